@@ -204,6 +204,88 @@ Reput_Folder2:
         End If
     End Sub
 
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        '//クリップボードの監視。新しい画像が入っていれば、加工して保存（または印刷）する。
+        If Moving_Flg = True Then Exit Sub '//前の画像を処理中
+        Moving_Flg = True
+        Try
+            Dim Clip_Image As Image = My.Computer.Clipboard.GetImage
+            Dim Clip_Bytes() As Byte = Image_To_Bytes(Clip_Image)
+
+            If First_Flg = True Then
+                '//開始時にクリップボードにあった画像は、比較の基準とし、保存しない。
+                First_Flg = False
+                bf_Clip_Image = Clip_Bytes
+                Exit Try
+            End If
+            If Clip_Image Is Nothing Then Exit Try
+            If bf_Clip_Image IsNot Nothing AndAlso bf_Clip_Image.SequenceEqual(Clip_Bytes) Then Exit Try '//前回と同じ画像
+            bf_Clip_Image = Clip_Bytes
+
+            '//指定したサイズ以下の画像は、取り扱わない
+            If Capture_Minimum_Flg = 1 AndAlso Clip_Image.Width <= Capture_Minimum_Width AndAlso Clip_Image.Height <= Capture_Minimum_Height Then Exit Try
+
+            Ctrl_Key_Down_Flg = GetAsyncKeyState(Keys.ControlKey) < 0 '//画像が来た時に、コントロールキーが押されているか
+            Dim Snap_Time As DateTime = DateTime.Now
+
+            If Capture_Delay_Flg > 0 Then
+                '//撮影遅延時間(全画面のみ)：待ってから、もう一度、画面全体を撮影する。
+                Dim Start_Time As Long = MM_GetTime()
+                While (CLng(MM_GetTime()) - Start_Time + &H100000000L) Mod &H100000000L < Capture_Delay_Flg * 1000L
+                    Application.DoEvents()
+                    System.Threading.Thread.Sleep(10)
+                End While
+                My.Computer.Clipboard.Clear()
+                Dim Screen_Image As Image = Print_Screen_Sub()
+                If Screen_Image IsNot Nothing Then
+                    Clip_Image = Screen_Image
+                    bf_Clip_Image = Image_To_Bytes(Screen_Image)
+                    Snap_Time = DateTime.Now
+                End If
+            End If
+
+            output_print_img = New Bitmap(Clip_Image)
+            If Grid_Draw_Flg = 1 Then
+                output_print_img = Image_Add_grid_line(output_print_img)
+                If output_print_img Is Nothing Then Throw New Exception("グリッド線の描画に、失敗しました。")
+            End If
+            If snap_Date_Caption_Flg = 1 Then
+                Set_Now_Time_String_To_Image(output_print_img, Set_Date_Format_String(snap_Date_Format_Flg, Snap_Time), snap_Date_Caption_Font, snap_Date_Caption_Color.A, snap_Date_Caption_Color, snap_Date_Position_Flg, False)
+            End If
+            If Watermark_Caption_Flg = 1 Then
+                Set_Now_Time_String_To_Image(output_print_img, Watermark_Caption_Str, Watermark_Caption_Font, Watermark_Caption_Alpha, Watermark_Caption_Color, 99, False)
+            End If
+
+            Dim bmp_FileName As String = SaveFileCName & Snap_Time.ToString("yyyyMMdd_HHmmss_fff")
+            If PrinterMove_Flg = 1 AndAlso Ctrl_Key_Down_Flg = True Then
+                '//直接プリントアウト
+                printer_img = New Bitmap(output_print_img)
+                PrinterControl_PrintOut(bmp_FileName)
+                If PrinterNoOutput_Flg = 1 Then Exit Try '//ファイルに出力しない
+            End If
+
+            bmp_FileName = Path.Combine(SaveFolderName, bmp_FileName)
+            Bitmap_File_Output_Sub(output_print_img, bmp_FileName)
+            If File.Exists(bmp_FileName) = False Then Throw New Exception(bmp_FileName & Environment.NewLine & "に、画像を出力できませんでした。")
+            C_Count += 1
+        Catch ex As Exception
+            Err_Function(ex.Message, True)
+        Finally
+            If output_print_img IsNot Nothing Then output_print_img.Dispose()
+            output_print_img = Nothing
+            Moving_Flg = False
+        End Try
+    End Sub
+
+    Private Function Image_To_Bytes(img As Image) As Byte()
+        '//画像の比較用に、ビットマップ形式のバイト列にする。
+        If img Is Nothing Then Return Nothing
+        Using ms As New MemoryStream
+            img.Save(ms, System.Drawing.Imaging.ImageFormat.Bmp)
+            Return ms.ToArray
+        End Using
+    End Function
+
     Private Function Err_Function(err_str As String, Folder_Check_Flg As Boolean) As Boolean
         ' The error is counted before asking, so the end summary includes errors the user chose to
         ' continue past. Returning True means the session was stopped.

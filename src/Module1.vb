@@ -57,7 +57,7 @@ Module Module1
         ' therefore can't be listed, and any piece longer than one character only matches as a
         ' whole.
         Dim S_str As String = "\a/a,a;a:a*a?a" & Convert.ToChar(34) & "a<a>a" & Convert.ToChar(124) & "a$a%a#a!a& " & Convert.ToChar(39) & "a@a" & Convert.ToChar(&HD) & "a" & Convert.ToChar(&HA) & "a" & Convert.ToChar(0) & "a：a" & Convert.ToChar(255) & "a~a" & Convert.ToChar(254) & "a'a" & Convert.ToChar(63)
-        Dim InputBox_Str As String = InputBox_Show(Message:="画像ファイルの、接頭語となる文字を、指定してください。", Title:="接頭語・変更", Default_Str:=SaveFileCName)
+        Dim InputBox_Str As String = InputBox_Show(text:="画像ファイルの、接頭語となる文字を、指定してください。", Title:="接頭語・変更", Default_Str:=SaveFileCName)
         Dim arr As String() = S_str.Split("a"c)
         ' An empty answer, from Cancel or from clearing the box, keeps the old prefix without a
         ' message.
@@ -96,7 +96,7 @@ Module Module1
             If System_Folder_Path = Check_Path Then
                 Return False
             End If
-            Dim System_Drive_info As New IO.DriveInfo(System_Folder_Path)
+            Dim System_Drive_info As New IO.DriveInfo(If(System_Folder_Path = "", "/", System_Folder_Path))
             ' Rejects the bare root of the system drive, but not folders below it.
             If Check_Path = System_Drive_info.Name Then
                 Return False
@@ -250,13 +250,24 @@ Module Module1
         ' a missing file.
         If IO.File.Exists(path:=Target_File_Path) Then
             Try
-                System.Diagnostics.Process.Start(Target_File_Path)
+                Process_Start_File(Target_File_Path)
             Catch ex As Exception
                 GoTo Help_Can_Not_Open_Flg
             End Try
         Else
 Help_Can_Not_Open_Flg:
             MessageBox.Show("残念ながら、" & Help_FilePath & "ファイルが、見つかりません。", Help_FilePath & "の喪失", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
+    End Sub
+    ''' <summary>
+    ''' ファイルを、関連付けられたプログラムで開く。Mono(Linux) の Process.Start は関連付けを使わないため、
+    ''' Windows 以外では xdg-open に渡す(区切りの "\" は "/" にする)。
+    ''' </summary>
+    Public Sub Process_Start_File(File_Path As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & File_Path.Replace("\", "/") & """")
+        Else
+            System.Diagnostics.Process.Start(File_Path)
         End If
     End Sub
     Public Function Print_Screen_Sub() As Image

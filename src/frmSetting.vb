@@ -383,7 +383,7 @@ L0:     e.Effect = DragDropEffects.None
             If MessageBox.Show(If(grid_Watermark_Flg, "グリッドを引く、", "透かしを入れる、") & "処理が、終了しました。" & Environment.NewLine &
                                "ファイルを開きますか？", "完了", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
 
-                System.Diagnostics.Process.Start(Save_Folder)
+                Process_Start_File(Save_Folder)
             End If
         Catch ex As Exception
 
