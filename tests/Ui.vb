@@ -69,7 +69,7 @@ Module Ui
                 Replies.RemoveAt(i)
                 Seen.Add(f.Text)
                 Texts.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
-                reply(f)
+                f.BeginInvoke(reply, f) ' outside this tick, so that the windows the reply opens are answered too
             ElseIf f.GetType.Name = "MessageBoxForm" Then
                 Seen.Add("unexpected: " & f.Text)
                 f.DialogResult = DialogResult.Cancel
