@@ -208,8 +208,9 @@ Reput_Folder2:
         '//クリップボードの監視。新しい画像が入っていれば、加工して保存（または印刷）する。
         If Moving_Flg = True Then Exit Sub '//前の画像を処理中
         Moving_Flg = True
+        Dim Clip_Image As Image = Nothing
         Try
-            Dim Clip_Image As Image = My.Computer.Clipboard.GetImage
+            Clip_Image = My.Computer.Clipboard.GetImage
             Dim Clip_Bytes() As Byte = Image_To_Bytes(Clip_Image)
 
             If First_Flg = True Then
@@ -238,6 +239,7 @@ Reput_Folder2:
                 My.Computer.Clipboard.Clear()
                 Dim Screen_Image As Image = Print_Screen_Sub()
                 If Screen_Image IsNot Nothing Then
+                    Clip_Image.Dispose()
                     Clip_Image = Screen_Image
                     bf_Clip_Image = Image_To_Bytes(Screen_Image)
                     Snap_Time = DateTime.Now
@@ -271,6 +273,7 @@ Reput_Folder2:
         Catch ex As Exception
             Err_Function(ex.Message, True)
         Finally
+            If Clip_Image IsNot Nothing Then Clip_Image.Dispose()
             If output_print_img IsNot Nothing Then output_print_img.Dispose()
             output_print_img = Nothing
             Moving_Flg = False

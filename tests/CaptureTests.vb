@@ -47,17 +47,52 @@ Public Class CaptureTests
                    Grid_Draw_Flg = 1 : Grid_Draw_Span = 50 : Grid_Draw_Bold = 2 : Grid_Trans_Point = 255
                    Grid_Draw_Color = Color.FromArgb(255, 0, 0, 255) : Grid_Chk_Color_Span_Flg = 0 : Grid_Label_Flg = 0
                    Capture(Ui.MakePng(src, "white.png", Color.White), dest, 3)
-                   Dim gridded = Files(dest).Except({}).OrderBy(Function(f) File.GetLastWriteTime(f)).Last
+                   Dim gridded = Files(dest).OrderBy(Function(f) File.GetLastWriteTime(f)).Last
                    Assert.Equal(3, Files(dest).Length)
                    Assert.Equal(Color.Blue.ToArgb, Ui.Pixel(gridded, 50, 25).ToArgb)
                    Assert.Equal(Color.Blue.ToArgb, Ui.Pixel(gridded, 25, 100).ToArgb)
                    Assert.Equal(Color.White.ToArgb, Ui.Pixel(gridded, 25, 25).ToArgb)
 
+                   Grid_Draw_Flg = 0
+                   snap_Date_Caption_Flg = 1 : snap_Date_Position_Flg = 3 : snap_Date_Caption_Color = Color.Black : snap_Date_Caption_Font = New Font("DejaVu Sans", 20)
+                   Watermark_Caption_Flg = 1 : Watermark_Caption_Str = "WWW" : Watermark_Caption_Color = Color.Black : Watermark_Caption_Alpha = 255
+                   Watermark_Caption_Font = New Font("DejaVu Sans", 40)
+                   Capture(Ui.MakePng(src, "white2.png", Color.White, 401, 300), dest, 4)
+                   snap_Date_Caption_Flg = 0 : Watermark_Caption_Flg = 0
+                   Dim captioned = Files(dest).OrderBy(Function(f) File.GetLastWriteTime(f)).Last
+                   Using bmp As New Bitmap(captioned)
+                       Dim Marked = Function(x0 As Integer, y0 As Integer, w As Integer, h As Integer) (From x In Enumerable.Range(x0, w), y In Enumerable.Range(y0, h) Where bmp.GetPixel(x, y).ToArgb <> Color.White.ToArgb).Any
+                       Assert.True(Marked(250, 250, 145, 45)) ' date, bottom right
+                       Assert.True(Marked(150, 130, 100, 40)) ' watermark, centre
+                       Assert.False(Marked(0, 0, 100, 100))
+                   End Using
+
                    Ui.Expect("完了", DialogResult.No)
                    main.Button3.PerformClick()
                    Assert.False(main.Timer1.Enabled)
                    Assert.Equal({"開始します。", "完了"}, Ui.Seen.ToArray)
-                   Assert.Contains("３枚撮影", Ui.Texts.Last)
+                   Assert.Contains("４枚撮影", Ui.Texts.Last)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub With_a_delay_the_whole_screen_is_taken_instead_of_the_clipboard_image()
+        Ui.Run(Sub()
+                   Dim src = Ui.NewFolder(), dest = Ui.NewFolder()
+                   Grid_Draw_Flg = 0 : Capture_Minimum_Flg = 1 : PrinterMove_Flg = 0
+                   Dim main = StartSession(dest)
+                   Capture_Delay_Flg = 1
+                   Try
+                       Capture(Ui.MakePng(src, "late.png", Color.Red), dest, 1)
+                   Finally
+                       Capture_Delay_Flg = 0
+                   End Try
+                   Assert.Single(Files(dest))
+                   Using shot As New Bitmap(Files(dest)(0))
+                       Assert.Equal(Screen.PrimaryScreen.Bounds.Size, shot.Size)
+                   End Using
+                   Ui.Expect("完了", DialogResult.No)
+                   main.Button3.PerformClick()
                End Sub)
     End Sub
 
