@@ -1,4 +1,4 @@
-' 代替 (stand-in): My.Computer.Clipboard の画像の読み書き。Mono のクリップボードは画像を保持しないため、
+' 代替 (stand-in): My.Computer.Clipboard の画像の読み取りと消去。Mono のクリップボードは画像を保持しないため、
 ' Windows 以外では X11 の CLIPBOARD セレクションを Debian の xclip で読む。part.vbproj が Windows 以外でのみ取り込む。
 Namespace My
 
