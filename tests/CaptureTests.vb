@@ -117,7 +117,6 @@ Public Class CaptureTests
     <Fact>
     Public Sub A_wide_image_prints_as_one_landscape_page()
         Ui.Run(Sub()
-                   Ui.MainForm()
                    PrinterNoDialog_Flg = 1 : PrinterSize_Flg = 1
                    Dim before = PdfCount()
                    Dim img As New Bitmap(1600, 900)

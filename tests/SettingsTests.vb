@@ -6,7 +6,6 @@ Public Class SettingsTests
     <Fact>
     Public Sub Saved_settings_come_back_including_Japanese_text_colours_and_fonts()
         Ui.Run(Sub()
-                   Ui.MainForm()
                    Watermark_Caption_Str = "透かし"
                    SaveFileCName = "画面"
                    Grid_Draw_Color = Color.FromArgb(255, 10, 20, 30)
@@ -26,7 +25,6 @@ Public Class SettingsTests
     <Fact>
     Public Sub A_missing_or_broken_settings_file_is_written_anew_with_the_defaults()
         Ui.Run(Sub()
-                   Ui.MainForm()
                    File.Delete(Ini)
                    SaveFileCName = "kept?"
                    INI_Save_Load(False)

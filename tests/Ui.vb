@@ -40,6 +40,7 @@ Module Ui
                              Seen.Clear()
                              Texts.Clear()
                              If Watcher Is Nothing Then Watcher = New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+                             MainForm() ' opened (and its settings loaded) before the test sets any
                              body()
                          Catch ex As Exception
                              err = ex
