@@ -69,7 +69,7 @@ Public Class Form1
             ' Another process with the same name means a second copy. MultiBoot_Flg is set before
             ' Close so that Form1_FormClosing skips the settings write and leaves the running
             ' copy's settings alone.
-            If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
+            If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 OrElse Mono_Other_Copy_Running() Then
                 MultiBoot_Flg = True
                 MessageBox.Show("同時に" & Application.ProductName & "を、" & System.Environment.NewLine & "二つ以上起動することは、出来ません。", "二重起動", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                 Me.Close()

@@ -212,16 +212,16 @@ Module Module1
     End Sub
 
     ''' <summary>
-    ''' Each try builds on the previous candidate, so suffixes pile up: "a.png" becomes
-    ''' "a_convert[0].png", then "a_convert[0]_convert[1].png". After 1001 tries the last candidate
-    ''' is returned whether or not it exists.
+    ''' Each try is made from the name given: "a.png" becomes "a_convert[0].png", then
+    ''' "a_convert[1].png". After 1001 tries the last candidate is returned whether or not it exists.
     ''' </summary>
     Public Sub Output_FileName_Overwrite_Check(ByRef Save_bmp_Path As String)
 
         If IO.File.Exists(Save_bmp_Path) = True Then
+            Dim Base_Path As String = Save_bmp_Path
             For id As Integer = 0 To 1000
 
-                Save_bmp_Path = IO.Path.Combine(IO.Path.GetDirectoryName(Save_bmp_Path), IO.Path.GetFileNameWithoutExtension(Save_bmp_Path) & "_convert[" & id.ToString & "]" & IO.Path.GetExtension(Save_bmp_Path))
+                Save_bmp_Path = IO.Path.Combine(IO.Path.GetDirectoryName(Base_Path), IO.Path.GetFileNameWithoutExtension(Base_Path) & "_convert[" & id.ToString & "]" & IO.Path.GetExtension(Base_Path))
                 If IO.File.Exists(Save_bmp_Path) = False Then
                     Exit For
                 End If
@@ -270,6 +270,26 @@ Help_Can_Not_Open_Flg:
             System.Diagnostics.Process.Start(File_Path)
         End If
     End Sub
+    ''' <summary>
+    ''' Mono(Linux) では、他の Mono のプロセス名がすべて "mono-sgen" となり、GetProcessesByName では
+    ''' 二重起動が分からない。そこで、/proc/(ID)/cmdline の、最初の(オプションでない)引数が、
+    ''' この exe と同じファイル名のプロセスを、他に起動中のものとして数える。Windows では、常に False。
+    ''' </summary>
+    Public Function Mono_Other_Copy_Running() As Boolean
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then Return False
+        Dim Exe_Name As String = IO.Path.GetFileName(System.Reflection.Assembly.GetExecutingAssembly.Location)
+        Dim My_Id As Integer = Process.GetCurrentProcess.Id
+        For Each p As Process In Process.GetProcesses
+            Try
+                Dim Args As String() = IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(Convert.ToChar(0))
+                Dim Exe_Arg As String = Args.Skip(1).FirstOrDefault(Function(a) Not a.StartsWith("-"))
+                If p.Id <> My_Id AndAlso Exe_Arg IsNot Nothing AndAlso String.Equals(IO.Path.GetFileName(Exe_Arg), Exe_Name, StringComparison.OrdinalIgnoreCase) Then Return True
+            Catch ex As Exception
+                '//調べている間に終了したプロセスなどは、数えない
+            End Try
+        Next
+        Return False
+    End Function
     Public Function Print_Screen_Sub() As Image
         Try
             ' Ctrl+PrintScreen puts the image on the clipboard, replacing whatever was there.

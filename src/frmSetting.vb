@@ -17,7 +17,7 @@ Public Class frmSetting
     Private Sub frmSetting_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' This is the only place the typed watermark text is stored. The TextChanged handler
         ' updates just the preview, so an empty box is saved as "SAMPLE". Batch watermarking
-        ' started before closing uses the previously stored text.
+        ' reads the box itself, in the same way.
         Watermark_Caption_Str = If(txtWatermark_Caption_Str.Text = "", "SAMPLE", txtWatermark_Caption_Str.Text)
     End Sub
 
@@ -341,7 +341,7 @@ L0:     e.Effect = DragDropEffects.None
                         Img = Image_Add_grid_line(New System.Drawing.Bitmap(Image.FromFile(FilePath)))
                     Else
                         Img = New System.Drawing.Bitmap(Image.FromFile(FilePath))
-                        Call Set_Now_Time_String_To_Image(Img, Watermark_Caption_Str, Watermark_Caption_Font, Watermark_Caption_Alpha, Watermark_Caption_Color, 99, True)
+                        Call Set_Now_Time_String_To_Image(Img, If(txtWatermark_Caption_Str.Text = "", "SAMPLE", txtWatermark_Caption_Str.Text), Watermark_Caption_Font, Watermark_Caption_Alpha, Watermark_Caption_Color, 99, True)
 
                     End If
 

@@ -5,13 +5,14 @@ Public Class BatchTests
     Private Shared Sub DropFiles(Tab As Control, Paths As String())
         Dim data As New DataObject(DataFormats.FileDrop, Paths)
         Dim onDragDrop = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim done = Ui.Seen.FindAll(Function(t) t = "完了").Count
         Ui.Expect("完了", DialogResult.No)
         onDragDrop.Invoke(Tab, {New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
-        Assert.True(Ui.PumpUntil(Function() Ui.Seen.Contains("完了")))
+        Assert.True(Ui.PumpUntil(Function() Ui.Seen.FindAll(Function(t) t = "完了").Count > done))
     End Sub
 
     <Fact>
-    Public Sub Dropped_images_get_the_grid_in_the_chosen_format_and_other_files_are_skipped()
+    Public Sub Dropped_images_get_the_grid_in_the_chosen_format_other_files_are_skipped_and_repeats_are_numbered()
         Ui.Run(Sub()
                    Dim src = Ui.NewFolder(), dest = Ui.NewFolder()
                    SaveFolderName = dest : optExport_Flg = 0
@@ -19,8 +20,12 @@ Public Class BatchTests
                    Grid_Chk_Color_Span_Flg = 0 : Grid_Label_Flg = 0
                    Dim files = {Ui.MakePng(src, "a.png", Color.White), Path.Combine(src, "notes.txt"), Ui.MakePng(src, "b.png", Color.White)}
                    File.WriteAllText(files(1), "not an image")
-                   SettingsTests.InSettingDialog(Sub(dlg) DropFiles(dlg.TabPage2, files))
-                   Assert.Equal({"a_convert.bmp", "b_convert.bmp"}, Directory.GetFiles(dest).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray)
+                   SettingsTests.InSettingDialog(Sub(dlg)
+                                                     DropFiles(dlg.TabPage2, files)
+                                                     DropFiles(dlg.TabPage2, {files(0)})
+                                                     DropFiles(dlg.TabPage2, {files(0)})
+                                                 End Sub)
+                   Assert.Equal({"a_convert.bmp", "a_convert_convert[0].bmp", "a_convert_convert[1].bmp", "b_convert.bmp"}, Directory.GetFiles(dest).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray)
                    Dim a = Path.Combine(dest, "a_convert.bmp")
                    Assert.Equal(Color.Red.ToArgb, Ui.Pixel(a, 100, 10).ToArgb)
                    Assert.Equal(Color.Red.ToArgb, Ui.Pixel(a, 10, 150).ToArgb)
@@ -28,22 +33,34 @@ Public Class BatchTests
                End Sub)
     End Sub
 
+    ''' <summary>Output must be Source with Text drawn in the centre as the watermark, pixel for pixel.</summary>
+    Private Shared Sub AssertWatermark(Source As String, Text As String, Output As String)
+        Using original = Image.FromFile(Source), actual As New Bitmap(Output)
+            Dim expected As New Bitmap(original)
+            Set_Now_Time_String_To_Image(expected, Text, Watermark_Caption_Font, Watermark_Caption_Alpha, Watermark_Caption_Color, 99, True)
+            Dim pixels = Enumerable.Range(0, 400 * 300).Select(Function(i) New Point(i Mod 400, i \ 400)).ToArray
+            Assert.True(pixels.All(Function(p) expected.GetPixel(p.X, p.Y).ToArgb = actual.GetPixel(p.X, p.Y).ToArgb))
+            Assert.True(pixels.Any(Function(p) actual.GetPixel(p.X, p.Y).ToArgb <> Color.White.ToArgb))
+            expected.Dispose()
+        End Using
+    End Sub
+
     <Fact>
-    Public Sub Dropped_images_get_the_watermark_in_the_centre()
+    Public Sub Dropped_images_get_the_watermark_typed_in_the_box_or_SAMPLE_in_the_centre()
         Ui.Run(Sub()
                    Dim src = Ui.NewFolder(), dest = Ui.NewFolder()
                    SaveFolderName = dest : optExport_Flg = 3
                    Watermark_Caption_Str = "WWW" : Watermark_Caption_Color = Color.Black : Watermark_Caption_Alpha = 255
                    Watermark_Caption_Font = New Font("DejaVu Sans", 40)
-                   SettingsTests.InSettingDialog(Sub(dlg) DropFiles(dlg.TabPage7, {Ui.MakePng(src, "c.png", Color.White)}))
-                   Dim c = Path.Combine(dest, "c_convert.png")
-                   Using bmp As New Bitmap(c)
-                       Dim centre = From x In Enumerable.Range(150, 100), y In Enumerable.Range(130, 40) Where bmp.GetPixel(x, y).ToArgb <> Color.White.ToArgb
-                       Assert.NotEmpty(centre)
-                       For Each p In {New Point(0, 0), New Point(399, 0), New Point(0, 299), New Point(399, 299)}
-                           Assert.Equal(Color.White.ToArgb, bmp.GetPixel(p.X, p.Y).ToArgb)
-                       Next
-                   End Using
+                   Dim c = Ui.MakePng(src, "c.png", Color.White)
+                   SettingsTests.InSettingDialog(Sub(dlg)
+                                                     dlg.txtWatermark_Caption_Str.Text = "III"
+                                                     DropFiles(dlg.TabPage7, {c})
+                                                     dlg.txtWatermark_Caption_Str.Text = ""
+                                                     DropFiles(dlg.TabPage7, {c})
+                                                 End Sub)
+                   AssertWatermark(c, "III", Path.Combine(dest, "c_convert.png"))
+                   AssertWatermark(c, "SAMPLE", Path.Combine(dest, "c_convert_convert[0].png"))
                End Sub)
     End Sub
 End Class

@@ -72,4 +72,51 @@ Public Class MainWindowTests
         Assert.Equal({Path.Combine(App_Path, "readme.txt"), Path.Combine(App_Path, "ご利用者様向けの説明書.txt")}, File.ReadAllLines(log))
         Assert.True(File.ReadAllLines(log).All(Function(f) File.Exists(f)))
     End Sub
+
+    ''' <summary>The built part.exe, started as the README does (the stubs on PATH, MONO_IOMAP=all).</summary>
+    Private Shared Function StartCopy() As Process
+        Dim si As New ProcessStartInfo("mono", """" & Path.Combine(App_Path, "part.exe") & """") With {.UseShellExecute = False}
+        si.EnvironmentVariables("PATH") = Path.GetFullPath(Path.Combine(App_Path, "../../../../stubs")) & ":" & si.EnvironmentVariables("PATH")
+        si.EnvironmentVariables("MONO_IOMAP") = "all"
+        Return Process.Start(si)
+    End Function
+
+    Private Shared Function Xdotool(Args As String) As String()
+        Using p = Process.Start(New ProcessStartInfo("xdotool", Args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = Text.Encoding.UTF8})
+            Dim out = p.StandardOutput.ReadToEnd
+            p.WaitForExit()
+            Return out.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+    End Function
+
+    ''' <summary>The X windows titled Title (xdotool's search does not match Japanese titles, so each name is read).</summary>
+    Private Shared Function WindowsTitled(Title As String) As String()
+        Return Xdotool("search --name .").Where(Function(w) Xdotool("getwindowname " & w).FirstOrDefault = Title).ToArray
+    End Function
+
+    <Fact>
+    Public Sub A_second_copy_says_so_and_exits_leaving_the_first_and_the_settings_file_alone()
+        Dim ini = Path.Combine(App_Path, INI_Name), title = "part " & GetType(Form1).Assembly.GetName.Version.ToString
+        Dim first As Process = Nothing, second As Process = Nothing
+        Ui.Run(Sub()
+                   Try
+                       Dim before = WindowsTitled(title).Length
+                       first = StartCopy()
+                       Assert.True(Ui.PumpUntil(Function() WindowsTitled(title).Length > before, 30))
+                       Dim stamp = New DateTime(2001, 1, 1, 0, 0, 0, DateTimeKind.Utc)
+                       File.SetLastWriteTimeUtc(ini, stamp)
+                       second = StartCopy()
+                       Assert.True(Ui.PumpUntil(Function() WindowsTitled("二重起動").Length = 1, 30))
+                       Xdotool("windowfocus " & WindowsTitled("二重起動")(0) & " key Return")
+                       Assert.True(second.WaitForExit(10000))
+                       Assert.False(first.HasExited)
+                       Assert.Equal(stamp, File.GetLastWriteTimeUtc(ini))
+                   Finally
+                       For Each p In {first, second}.Where(Function(c) c IsNot Nothing AndAlso Not c.HasExited)
+                           p.Kill()
+                           p.WaitForExit()
+                       Next
+                   End Try
+               End Sub)
+    End Sub
 End Class
