@@ -56,7 +56,7 @@ Module Module1
         ' Each piece between the "a" separators is one forbidden substring. The letter "a" itself
         ' therefore can't be listed, and any piece longer than one character only matches as a
         ' whole.
-        Dim S_str As String = "\a/a,a;a:a*a?a" & Convert.ToChar(34) & "a<a>a" & Convert.ToChar(124) & "a$a%a#a!a& " & Convert.ToChar(39) & "a@a" & Convert.ToChar(&HD) & "a" & Convert.ToChar(&HA) & "a" & Convert.ToChar(0) & "a：a" & Convert.ToChar(255) & "a~a" & Convert.ToChar(254) & "a'a" & Convert.ToChar(63)
+        Dim S_str As String = "\a/a,a;a:a*a?a" & Convert.ToChar(34) & "a<a>a" & Convert.ToChar(124) & "a$a%a#a!a&a" & Convert.ToChar(39) & "a@a" & Convert.ToChar(&HD) & "a" & Convert.ToChar(&HA) & "a" & Convert.ToChar(0) & "a：a" & Convert.ToChar(255) & "a~a" & Convert.ToChar(254) & "a'a" & Convert.ToChar(63)
         Dim InputBox_Str As String = InputBox_Show(text:="画像ファイルの、接頭語となる文字を、指定してください。", Title:="接頭語・変更", Default_Str:=SaveFileCName)
         Dim arr As String() = S_str.Split("a"c)
         ' An empty answer, from Cancel or from clearing the box, keeps the old prefix without a
@@ -157,7 +157,7 @@ Module Module1
     End Sub
     ''' <summary>
     ''' Both arguments are ByRef. The caller gets back the final file name, with its extension and
-    ''' any numbered suffix.
+    ''' any numbered suffix. A failed save throws, with that file name in the message.
     ''' </summary>
     Public Sub Bitmap_File_Output_Sub(ByRef output_print_img As Bitmap, ByRef bmp_FileName As String)
 
@@ -207,7 +207,8 @@ Module Module1
 
             End Select
         Catch ex As Exception
-
+            '//保存の失敗は、呼び出し元に知らせる
+            Throw New Exception(bmp_FileName & Environment.NewLine & "に、画像を出力できませんでした。" & Environment.NewLine & ex.Message, ex)
         End Try
     End Sub
 
@@ -291,6 +292,7 @@ Help_Can_Not_Open_Flg:
         Return False
     End Function
     Public Function Print_Screen_Sub() As Image
+        Dim bmp As Bitmap = Nothing
         Try
             ' Ctrl+PrintScreen puts the image on the clipboard, replacing whatever was there.
             ' DoEvents lets that message be processed before the clipboard is read.
@@ -302,10 +304,10 @@ Help_Can_Not_Open_Flg:
             If ScreenCapture Is Nothing Then
 
                 ' The fallback copies the primary screen only.
-                Dim bmp As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
-                Dim g As Graphics = Graphics.FromImage(bmp)
-                g.CopyFromScreen(New Point(0, 0), New Point(0, 0), bmp.Size)
-                g.Dispose()
+                bmp = New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    g.CopyFromScreen(New Point(0, 0), New Point(0, 0), bmp.Size)
+                End Using
                 ScreenCapture = bmp
                 If ScreenCapture Is Nothing Then
                     Exit Try
@@ -313,6 +315,7 @@ Help_Can_Not_Open_Flg:
             End If
             Return ScreenCapture
         Catch ex As Exception
+            If bmp IsNot Nothing Then bmp.Dispose()
         End Try
         ' Reached on any exception, so callers must handle Nothing.
         Return Nothing

@@ -327,7 +327,7 @@ L0:     e.Effect = DragDropEffects.None
             btnDraw_Grid_Line.Text = "処理中...."
             btnWatermark_Caption.Text = btnDraw_Grid_Line.Text
             Application.DoEvents()
-            Dim cnt As Integer = 0, Save_Folder As String = ""
+            Dim cnt As Integer = 0, Save_Folder As String = "", Err_Files As String = ""
 
             For Each FilePath As String In Convert_Image_FilePath_List
                 Dim Img As System.Drawing.Bitmap = Nothing
@@ -336,14 +336,17 @@ L0:     e.Effect = DragDropEffects.None
                     ' Files with other extensions, including the zip files the open dialog offers,
                     ' are skipped before cnt is advanced. The shown count can end below the total.
                     If extention <> ".jpg" AndAlso extention <> ".bmp" AndAlso extention <> ".gif" AndAlso extention <> ".png" AndAlso extention <> ".jpeg" Then Continue For
-                    If grid_Watermark_Flg Then
-                        ' The loaded image is copied into a new Bitmap before drawing.
-                        Img = Image_Add_grid_line(New System.Drawing.Bitmap(Image.FromFile(FilePath)))
-                    Else
-                        Img = New System.Drawing.Bitmap(Image.FromFile(FilePath))
-                        Call Set_Now_Time_String_To_Image(Img, If(txtWatermark_Caption_Str.Text = "", "SAMPLE", txtWatermark_Caption_Str.Text), Watermark_Caption_Font, Watermark_Caption_Alpha, Watermark_Caption_Color, 99, True)
+                    Using Src_Img As Image = Image.FromFile(FilePath)
+                        If grid_Watermark_Flg Then
+                            ' The loaded image is copied into a new Bitmap before drawing, and is
+                            ' disposed (releasing the file) at End Using.
+                            Img = Image_Add_grid_line(New System.Drawing.Bitmap(Src_Img))
+                        Else
+                            Img = New System.Drawing.Bitmap(Src_Img)
+                            Call Set_Now_Time_String_To_Image(Img, If(txtWatermark_Caption_Str.Text = "", "SAMPLE", txtWatermark_Caption_Str.Text), Watermark_Caption_Font, Watermark_Caption_Alpha, Watermark_Caption_Color, 99, True)
 
-                    End If
+                        End If
+                    End Using
 
 
                     If Not (Img Is Nothing) Then
@@ -356,11 +359,15 @@ L0:     e.Effect = DragDropEffects.None
                         ' empty when no file was written.
                         Save_Folder = Saved_Filename
                         Img.Dispose()
+                    Else
+                        Err_Files &= Environment.NewLine & FilePath '//グリッド線の描画に失敗
                     End If
                     Img = Nothing
 
                 Catch ex As Exception
-
+                    '//読めない・保存できないファイルは、終了時に知らせる
+                    Err_Files &= Environment.NewLine & FilePath
+                    If Img IsNot Nothing Then Img.Dispose()
                 End Try
 
                 cnt += 1
@@ -380,8 +387,10 @@ L0:     e.Effect = DragDropEffects.None
             btnWatermark_Caption.Text = "指定画像に" & Environment.NewLine & "透かしを入れる"
             Application.DoEvents()
 
+            ' When no file was written, only OK is offered, so nothing is opened.
             If MessageBox.Show(If(grid_Watermark_Flg, "グリッドを引く、", "透かしを入れる、") & "処理が、終了しました。" & Environment.NewLine &
-                               "ファイルを開きますか？", "完了", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+                               If(Err_Files = "", "", "次のファイルは、処理できませんでした。" & Err_Files & Environment.NewLine) &
+                               If(Save_Folder = "", "", "ファイルを開きますか？"), "完了", If(Save_Folder = "", MessageBoxButtons.OK, MessageBoxButtons.YesNo), MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
 
                 Process_Start_File(Save_Folder)
             End If
@@ -531,6 +540,9 @@ L0:     e.Effect = DragDropEffects.None
                     ' Longer text is cut to its first 6 bytes. For example, "あいうえ" is 8 bytes and
                     ' the preview shows "あいう".
                     Dim tmp As String = enc.GetString(mystr_byte, 0, 6)
+                    ' When the 6th byte is the first half of a full-width character, the cut is
+                    ' made at 5 bytes instead. For example, "aあいう" is previewed as "aあい".
+                    If Not Chk_String.StartsWith(tmp, StringComparison.Ordinal) Then tmp = enc.GetString(mystr_byte, 0, 5)
                     Label23.Text = tmp.Replace(Convert.ToChar(0), "")
             End Select
 

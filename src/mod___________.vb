@@ -13,13 +13,14 @@ Module mod画像にグリッド線描画テスト
     ''' exception.
     ''' </summary>
     Public Function Image_Add_grid_line(Base_Image As Bitmap) As Bitmap
+        Dim grphc As Graphics = Nothing, pen As Pen = Nothing
         Try
 
             '元画像から画像を生成し、事前にGraphicsオブジェクトを取得しておく
-            Dim grphc = Graphics.FromImage(Base_Image)
+            grphc = Graphics.FromImage(Base_Image)
 
             '描画ペンを作成
-            Dim pen As Pen = New System.Drawing.Pen(Color.FromArgb(Grid_Trans_Point, Grid_Draw_Color), Grid_Draw_Bold)
+            pen = New System.Drawing.Pen(Color.FromArgb(Grid_Trans_Point, Grid_Draw_Color), Grid_Draw_Bold)
 
 
             Dim Count As Integer = 0
@@ -118,6 +119,8 @@ Module mod画像にグリッド線描画テスト
             '画像描画
             Return Base_Image
         Catch ex As Exception
+            If pen IsNot Nothing Then pen.Dispose()
+            If grphc IsNot Nothing Then grphc.Dispose()
             Return Nothing
         End Try
     End Function

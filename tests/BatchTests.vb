@@ -33,6 +33,28 @@ Public Class BatchTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub A_file_that_cannot_be_read_or_saved_is_named_in_the_end_message_and_nothing_is_offered_to_open()
+        Ui.Run(Sub()
+                   Dim src = Ui.NewFolder(), dest = Ui.NewFolder()
+                   SaveFolderName = dest : optExport_Flg = 3
+                   Dim good = Ui.MakePng(src, "good.png", Color.White), bad = Path.Combine(src, "bad.png")
+                   File.WriteAllText(bad, "not an image")
+                   Dim unreadable = "", unsaved = ""
+                   SettingsTests.InSettingDialog(Sub(dlg)
+                                                     DropFiles(dlg.TabPage7, {bad, good})
+                                                     unreadable = Ui.Texts.Last
+                                                     Directory.Delete(dest, True)
+                                                     DropFiles(dlg.TabPage7, {good})
+                                                     unsaved = Ui.Texts.Last
+                                                 End Sub)
+                   Assert.Contains(bad, unreadable)
+                   Assert.DoesNotContain(good, unreadable)
+                   Assert.Contains(good, unsaved)
+                   Assert.DoesNotContain("開きますか", unsaved)
+               End Sub)
+    End Sub
+
     ''' <summary>Output must be Source with Text drawn in the centre as the watermark, pixel for pixel.</summary>
     Private Shared Sub AssertWatermark(Source As String, Text As String, Output As String)
         Using original = Image.FromFile(Source), actual As New Bitmap(Output)
