@@ -1,4 +1,4 @@
-Module mod画像にグリッド線描画テスト
+Module mod画像にグリッド線描画
     Public Grid_Draw_Flg As Byte = 0
     Public Grid_Draw_Bold As Integer = 10
     Public Grid_Draw_Span As Integer = 100
@@ -71,7 +71,7 @@ Module mod画像にグリッド線描画テスト
             If Grid_Label_Flg = 1 Then
                 ' The outer FromArgb replaces the alpha with Grid_Trans_Point. The colour matches
                 ' the emphasised lines when darkening is on.
-                Using bruash As SolidBrush = New SolidBrush(Color.FromArgb(Grid_Trans_Point, If(Grid_Chk_Color_Span_Flg = 1, Color.FromArgb(Grid_Trans_Point, Grid_Draw_Color.R \ 2, Grid_Draw_Color.G \ 2, Grid_Draw_Color.B \ 2), Grid_Draw_Color)))
+                Using brush As SolidBrush = New SolidBrush(Color.FromArgb(Grid_Trans_Point, If(Grid_Chk_Color_Span_Flg = 1, Color.FromArgb(Grid_Trans_Point, Grid_Draw_Color.R \ 2, Grid_Draw_Color.G \ 2, Grid_Draw_Color.B \ 2), Grid_Draw_Color)))
 
 
                     ' Labels go only on emphasised lines, e.g. span 100 × count 5 labels 500px,
@@ -79,8 +79,7 @@ Module mod画像にグリッド線描画テスト
                     Dim D_SP As Integer = Grid_Draw_Span * Grid_Chk_Color_Span_Count
                     ' Integer steps of 13 points, e.g. bold 10 gives (2+1)×13 = 39.
                     Dim B_sz As Single = ((Grid_Draw_Bold \ 5) + 1) * 13
-                    Dim strFontName As String = Form1.Font.Name
-                    Dim fnt As New Font(strFontName, B_sz, FontStyle.Bold)
+                    Dim fnt As New Font(Form1.Font.Name, B_sz, FontStyle.Bold)
 
                     If D_SP <= Base_Image.Height Then
                         '縦線用ループ部分
@@ -89,7 +88,7 @@ Module mod画像にグリッド線描画テスト
                                 Dim s As SizeF = grphc.MeasureString(To_Draw_Y.ToString & "px", fnt)
                                 ' Places the text just above the line. Here pen.Width is whatever
                                 ' the last line drawn left it at.
-                                grphc.DrawString(To_Draw_Y.ToString & "px", fnt, bruash, 0, To_Draw_Y - s.Height - CType((pen.Width), Long) \ 3)
+                                grphc.DrawString(To_Draw_Y.ToString & "px", fnt, brush, 0, To_Draw_Y - s.Height - pen.Width \ 3)
                             Catch ex As Exception
                             End Try
                         Next
@@ -101,7 +100,7 @@ Module mod画像にグリッド線描画テスト
                                 Dim s As SizeF = grphc.MeasureString(To_Draw_X.ToString & "px", fnt)
                                 ' Places the text just left of the line, offset by half the pen
                                 ' width.
-                                grphc.DrawString(To_Draw_X.ToString & "px", fnt, bruash, To_Draw_X - s.Width * 1 - CType((pen.Width), Long) \ 2, 0)
+                                grphc.DrawString(To_Draw_X.ToString & "px", fnt, brush, To_Draw_X - s.Width - pen.Width \ 2, 0)
                             Catch ex As Exception
                             End Try
                         Next

@@ -48,9 +48,9 @@ Module mod画像に撮影時刻を追加
                             spanX = orig.Width - (Text_size.Width) - tempSpan
                             SpanY = orig.Height - (Text_size.Height) - tempSpan
                         Case 99
-                            spanX = CType(orig.Width - (Text_size.Width), Long) \ 2
+                            spanX = (orig.Width - Text_size.Width) \ 2
                             ' The centre offset is rounded first, then halved by integer division.
-                            SpanY = CType(orig.Height - (Text_size.Height), Long) \ 2
+                            SpanY = (orig.Height - Text_size.Height) \ 2
                         Case Else
                             spanX = orig.Width - (Text_size.Width) - tempSpan
                             SpanY = orig.Height - (Text_size.Height) - tempSpan
@@ -60,7 +60,6 @@ Module mod画像に撮影時刻を追加
                     Using B_Br As SolidBrush = New SolidBrush(Color.FromArgb(d_Alpha, d_Color))
                         gr.DrawString(Info_Str, d_Font, B_Br, spanX, SpanY)
                     End Using
-                    gr.Dispose()
                 End Using
 
             Catch ex As Exception
