@@ -55,7 +55,6 @@ Public Class Form1
         printer_img = Nothing
 
         bf_Clip_Image = Nothing
-        bf_Clip_Image = Nothing
     End Sub
 
     Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
@@ -179,7 +178,6 @@ Reput_Folder2:
                 Err_Count = 0
                 Moving_Flg = False       '//循環中
                 First_Flg = True         '//初回起動後
-                bf_Clip_Image = Nothing
                 bf_Clip_Image = Nothing
 
                 Timer1.Interval = ClipBoard_Poling_Span
@@ -339,7 +337,7 @@ Reput_Folder2:
         Me.WindowState = FormWindowState.Minimized
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles btnPrtSc.Click
+    Private Sub btnPrtSc_Click(sender As Object, e As EventArgs) Handles btnPrtSc.Click
         ' This refuses a new capture while the previous one is still being processed.
         If Moving_Flg = True Then
             MessageBox.Show("現在画面撮影の処理中です。" & System.Environment.NewLine & "もうしばらく待って押してください。", "撮影処理中", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
