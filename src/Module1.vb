@@ -27,13 +27,12 @@ Module Module1
         Using ofd As New FolderBrowserDialog
             With ofd
                 ofd.Description = "画像保存先フォルダを、選択してください。"
-                Dim Temp_FileName As String = SaveFolderName
                 ' A stored folder that no longer exists falls back to the executable's folder.
-                If System.IO.Directory.Exists(path:=Temp_FileName) = True Then
+                If System.IO.Directory.Exists(path:=SaveFolderName) = True Then
                     '存在するディレクトリの場合
-                    .SelectedPath = Temp_FileName
+                    .SelectedPath = SaveFolderName
                 Else
-                    .SelectedPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
+                    .SelectedPath = App_Path
                 End If
 
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -232,20 +231,19 @@ Module Module1
     End Sub
     Public Function Get_Jpg_EncoderInfo() As System.Drawing.Imaging.ImageCodecInfo
         'ImageCodecInfoの配列を取得する
-        Dim image_diarys As System.Drawing.Imaging.ImageCodecInfo() = _
+        Dim image_encoders As System.Drawing.Imaging.ImageCodecInfo() = _
             System.Drawing.Imaging.ImageCodecInfo.GetImageEncoders()
         Dim i As System.Int32
-        For i = 0 To image_diarys.Length - 1
+        For i = 0 To image_encoders.Length - 1
             ' Matched by format GUID. Returns Nothing when no JPEG encoder is installed.
-            If image_diarys(i).FormatID = System.Drawing.Imaging.ImageFormat.Jpeg.Guid Then
-                Return image_diarys(i)
+            If image_encoders(i).FormatID = System.Drawing.Imaging.ImageFormat.Jpeg.Guid Then
+                Return image_encoders(i)
             End If
         Next i
         Return Nothing
     End Function
     Public Sub Help_File_txt_Open(Help_FilePath As String)
-        Dim App_Folder_path As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
-        Dim Target_File_Path As String = App_Folder_path & "\" & Help_FilePath
+        Dim Target_File_Path As String = App_Path & "\" & Help_FilePath
 
         ' The file is opened with its associated program. A failed start shows the same message as
         ' a missing file.
@@ -309,9 +307,6 @@ Help_Can_Not_Open_Flg:
                     g.CopyFromScreen(New Point(0, 0), New Point(0, 0), bmp.Size)
                 End Using
                 ScreenCapture = bmp
-                If ScreenCapture Is Nothing Then
-                    Exit Try
-                End If
             End If
             Return ScreenCapture
         Catch ex As Exception

@@ -327,7 +327,7 @@ L0:     e.Effect = DragDropEffects.None
             btnDraw_Grid_Line.Text = "処理中...."
             btnWatermark_Caption.Text = btnDraw_Grid_Line.Text
             Application.DoEvents()
-            Dim cnt As Integer = 0, Save_Folder As String = "", Err_Files As String = ""
+            Dim cnt As Integer = 0, Last_Saved_File As String = "", Err_Files As String = ""
 
             For Each FilePath As String In Convert_Image_FilePath_List
                 Dim Img As System.Drawing.Bitmap = Nothing
@@ -357,7 +357,7 @@ L0:     e.Effect = DragDropEffects.None
                         Bitmap_File_Output_Sub(Img, Saved_Filename)
                         ' Holds the last written output path for the "open file" prompt. It stays
                         ' empty when no file was written.
-                        Save_Folder = Saved_Filename
+                        Last_Saved_File = Saved_Filename
                         Img.Dispose()
                     Else
                         Err_Files &= Environment.NewLine & FilePath '//グリッド線の描画に失敗
@@ -372,7 +372,7 @@ L0:     e.Effect = DragDropEffects.None
 
                 cnt += 1
                 ' The denominator is the full list length, including skipped files.
-                btnDraw_Grid_Line.Text = "処理中 " & (cnt).ToString & "/" & Convert_Image_FilePath_List.Length
+                btnDraw_Grid_Line.Text = "処理中 " & cnt.ToString & "/" & Convert_Image_FilePath_List.Length
                 btnWatermark_Caption.Text = btnDraw_Grid_Line.Text
                 Application.DoEvents()
             Next
@@ -390,9 +390,9 @@ L0:     e.Effect = DragDropEffects.None
             ' When no file was written, only OK is offered, so nothing is opened.
             If MessageBox.Show(If(grid_Watermark_Flg, "グリッドを引く、", "透かしを入れる、") & "処理が、終了しました。" & Environment.NewLine &
                                If(Err_Files = "", "", "次のファイルは、処理できませんでした。" & Err_Files & Environment.NewLine) &
-                               If(Save_Folder = "", "", "ファイルを開きますか？"), "完了", If(Save_Folder = "", MessageBoxButtons.OK, MessageBoxButtons.YesNo), MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+                               If(Last_Saved_File = "", "", "ファイルを開きますか？"), "完了", If(Last_Saved_File = "", MessageBoxButtons.OK, MessageBoxButtons.YesNo), MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
 
-                Process_Start_File(Save_Folder)
+                Process_Start_File(Last_Saved_File)
             End If
         Catch ex As Exception
 

@@ -292,22 +292,22 @@ Module modINI
     ''' "v12" becomes "v１２". With Nothing, Replace throws, the error is caught and Nothing is
     ''' returned.
     ''' </summary>
-    Public Function Zenkaku_Convert(ByVal fff As String) As String
+    Public Function Zenkaku_Convert(ByVal Convert_Str As String) As String
         Try
-            fff = fff.Replace("0", "０")
-            fff = fff.Replace("1", "１")
-            fff = fff.Replace("2", "２")
-            fff = fff.Replace("3", "３")
-            fff = fff.Replace("4", "４")
-            fff = fff.Replace("5", "５")
-            fff = fff.Replace("6", "６")
-            fff = fff.Replace("7", "７")
-            fff = fff.Replace("8", "８")
-            fff = fff.Replace("9", "９")
+            Convert_Str = Convert_Str.Replace("0", "０")
+            Convert_Str = Convert_Str.Replace("1", "１")
+            Convert_Str = Convert_Str.Replace("2", "２")
+            Convert_Str = Convert_Str.Replace("3", "３")
+            Convert_Str = Convert_Str.Replace("4", "４")
+            Convert_Str = Convert_Str.Replace("5", "５")
+            Convert_Str = Convert_Str.Replace("6", "６")
+            Convert_Str = Convert_Str.Replace("7", "７")
+            Convert_Str = Convert_Str.Replace("8", "８")
+            Convert_Str = Convert_Str.Replace("9", "９")
         Catch ex As Exception
 
         End Try
-        Return fff
+        Return Convert_Str
     End Function
 
 
